@@ -1,0 +1,25 @@
+Module GlobalSettings
+    Public Left As Short
+    Public Top As Short
+    Public Width As Short
+    Public Height As Short
+    Public state As Byte
+    Public PlaySnd As String
+    Public SoundFile As String
+    Public PopupWindow As String
+    Public AlwaysOnTop As String
+    Public MinOnStart As String
+    Public LoadOnstart As String
+    Public LogoPath As String
+    Sub save(ByRef ctrl As Form)
+        If (Left < 0 Or Top < 0) Then
+            Width = 176
+            Height = 352
+            Top = Screen.GetWorkingArea(ctrl).Height - ctrl.Height
+            Left = Screen.GetWorkingArea(ctrl).Width - ctrl.Width
+        End If
+        If LogoPath = "" Then LogoPath = "Default"
+
+        xmlSettings.writexml()
+    End Sub
+End Module
