@@ -11,6 +11,24 @@ Module GlobalSettings
     Public MinOnStart As String
     Public LoadOnstart As String
     Public LogoPath As String
+    ''' <summary>
+    ''' Reads Settings.xml; where that fails (first start, broken file) the defaults are set and
+    ''' saved, and the negative Left makes save place the window.
+    ''' </summary>
+    Sub Load(ByRef ctrl As Form)
+        If xmlSettings.readxml() = False Then
+            Left = -1
+            state = 0
+            PlaySnd = "Yes"
+            SoundFile = ""
+            PopupWindow = "Yes"
+            AlwaysOnTop = "True"
+            MinOnStart = "No"
+            LoadOnstart = "No"
+            LogoPath = "Default"
+            save(ctrl)
+        End If
+    End Sub
     Sub save(ByRef ctrl As Form)
         If (Left < 0 Or Top < 0) Then
             Width = 176

@@ -412,7 +412,7 @@ Partial Class frmMain
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Panel2.Location = New System.Drawing.Point(0, 230)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(172, 32)
+        Me.Panel2.Size = New System.Drawing.Size(172, 30)
         Me.Panel2.TabIndex = 38
         '
         'FlashIcon
@@ -450,7 +450,7 @@ Partial Class frmMain
         Me.MinimumSize = New System.Drawing.Size(180, 0)
         Me.Name = "frmMain"
         Me.Opacity = 0
-        Me.ShowInTaskbar = False
+        Me.ShowInTaskbar = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "E-Task"
         Me.ToolTip1.SetToolTip(Me, "E-Task Version 1.1.0")

@@ -108,10 +108,8 @@ Public Class frmMain
             End If
             GlobalSettings.Load(Me) ' Load Global Settings
             TopMost = CBool(GlobalSettings.AlwaysOnTop) ' Should the Window be always on Top
-            ' SetBounds takes x, y, width, height. GlobalSettings.Top therefore sets the
-            ' horizontal position and Left the vertical, and whatever saves them must keep this
-            ' order.
-            SetBounds(GlobalSettings.Top, GlobalSettings.Left, GlobalSettings.Width, GlobalSettings.Height) ' Set Bounds of the form
+            SetBounds(GlobalSettings.Left, GlobalSettings.Top, GlobalSettings.Width, GlobalSettings.Height) ' Set Bounds of the form
+            WindowState = CType(GlobalSettings.state, FormWindowState)
             ' Should We Load a Logo
             If GlobalSettings.LogoPath <> "" Then
                 ' A missing or unreadable file leaves the designer image in place.
@@ -123,8 +121,9 @@ Public Class frmMain
             End If
             ' Test to see that does user want to start minimized
             If GlobalSettings.MinOnStart = "No" Then
-                ' The designer starts the form with Opacity 0 and off the taskbar. Opacity is a
-                ' fraction, and anything above 1 shows as fully opaque.
+                ' The designer starts the form with Opacity 0. Opacity is a fraction, and anything
+                ' above 1 shows as fully opaque. ShowInTaskbar is already True in the designer:
+                ' under Mono a change of it recreates the window and raises Load once more.
                 ShowInTaskbar = True
                 Opacity = 100
             End If
@@ -141,6 +140,30 @@ Public Class frmMain
             MsgBox("Application has been terminated. " + exp.Message, MsgBoxStyle.Exclamation, "e-Task")
             Application.Exit()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the window's place and size (of a normal window only), its state, the settings and
+    ''' both lists. A Load that quit early, before the tray icon was shown, saves nothing.
+    ''' </summary>
+    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As CancelEventArgs)
+        If Not SysTray.Visible Then Exit Sub
+        If WindowState = FormWindowState.Normal Then
+            GlobalSettings.Left = CShort(Left)
+            GlobalSettings.Top = CShort(Top)
+            GlobalSettings.Width = CShort(Width)
+            GlobalSettings.Height = CShort(Height)
+        End If
+        GlobalSettings.state = CByte(WindowState)
+        GlobalSettings.save(Me)
+        xmlData.writexml(lstv_ToDo, lstv_Done)
+        ' The icon leaves the tray here; under Mono, a tray icon still shown when the program
+        ' ends hangs its last clean-up.
+        SysTray.Visible = False
+    End Sub
+
+    Private Sub MenuItem6_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -506,8 +529,7 @@ Public Class frmMain
     End Sub
 
     Private Sub MenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
-        ' A minimized start left the form transparent and off the taskbar, so both are undone
-        ' before Show.
+        ' A minimized start left the form transparent, so that is undone before Show.
         If GlobalSettings.MinOnStart = "Yes" Then
             ShowInTaskbar = True
             Opacity = 100

@@ -47,6 +47,46 @@ Public Class frmSettings
 
     End Sub
 
+    ''' <summary>
+    ''' Writes every box back in the forms frmSettings_Load reads, sets or removes the Run value,
+    ''' saves and closes.
+    ''' </summary>
+    Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If chkbox_Playsound.Checked Then
+            GlobalSettings.PlaySnd = "Yes"
+        Else
+            GlobalSettings.PlaySnd = "No"
+        End If
+        GlobalSettings.SoundFile = txtboxsound.Text
+
+        If chkbox_Popup.Checked Then
+            GlobalSettings.PopupWindow = "Yes"
+        Else
+            GlobalSettings.PopupWindow = "No"
+        End If
+
+        If chkbox_Load.Checked Then
+            GlobalSettings.LoadOnstart = "Yes"
+            autoStart.LoadByRegistry()
+        Else
+            GlobalSettings.LoadOnstart = "No"
+            autoStart.donotLoadByRegistry()
+        End If
+
+        If chkbox_Min.Checked Then
+            GlobalSettings.MinOnStart = "Yes"
+        Else
+            GlobalSettings.MinOnStart = "No"
+        End If
+
+        GlobalSettings.AlwaysOnTop = CStr(chkbox_OnTop.Checked)
+
+        GlobalSettings.save(Me)
+        Me.Dispose()
+
+    End Sub
+
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
 
         ' Disposing closes the dialog without writing any setting back.
