@@ -31,10 +31,10 @@ Module GlobalSettings
     End Sub
     Sub save(ByRef ctrl As Form)
         If (Left < 0 Or Top < 0) Then
-            Width = 176
+            Width = 180
             Height = 352
-            Top = Screen.GetWorkingArea(ctrl).Height - ctrl.Height
-            Left = Screen.GetWorkingArea(ctrl).Width - ctrl.Width
+            Top = Screen.GetWorkingArea(ctrl).Height - Height
+            Left = Screen.GetWorkingArea(ctrl).Width - Width
         End If
         If LogoPath = "" Then LogoPath = "Default"
 

@@ -83,14 +83,15 @@ Public Class frmSettings
         GlobalSettings.AlwaysOnTop = CStr(chkbox_OnTop.Checked)
 
         GlobalSettings.save(Me)
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
 
-        ' Disposing closes the dialog without writing any setting back.
-        Me.Dispose()
+        ' Closing the dialog writes no setting back. (Disposed inside its own ShowDialog, Mono
+        ' leaves the main window disabled.)
+        Me.Close()
 
     End Sub
 
