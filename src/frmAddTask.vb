@@ -58,12 +58,12 @@ Public Class frmAddTask
 
         End If
         OkCancel = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
         OkCancel = 2
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub chkbox_Remind_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbox_Remind.CheckedChanged

@@ -58,16 +58,17 @@ Partial Public Class frmEditTask
             ElseIf AddEditDetailMode = 3 Then
 
             End If
-            ' Hiding rather than closing lets the caller still read LItem and OkCancel. 1 means
+            ' Closing a modal dialog does not dispose it, so the caller can still read LItem and
+            ' OkCancel; Mono enables the main window again only when a dialog closes. 1 means
             ' confirmed and 2 means cancelled.
             OkCancel = 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
         OkCancel = 2
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

@@ -2,8 +2,8 @@ Public Class frmRegisteration
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Set to "Registered" or "Unregistered"; the form hides rather than closes, so this stays
-    ''' readable afterwards.
+    ''' Set to "Registered" or "Unregistered"; closing this modal dialog does not dispose it, so
+    ''' this stays readable afterwards.
     ''' </summary>
     Public action As String = "Unregistered"
 
@@ -22,7 +22,7 @@ Public Class frmRegisteration
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
         action = "Unregistered"
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
@@ -39,7 +39,7 @@ Public Class frmRegisteration
             ' The key is stored only after it matches the product ID.
             RegSetup.WriteValue("Key", getkey)
             action = "Registered"
-            Me.Hide()
+            Me.Close()
         Else
             MsgBox("Invalid Key entered, Please re-enter the correct key.", MsgBoxStyle.OKOnly _
                 , "e-Task")

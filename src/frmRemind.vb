@@ -33,29 +33,30 @@ Public Class frmRemind
     Private Sub cmdDoneIt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDoneIt.Click
 
         action = "Have Done It"
-        ' Hide rather than Close, so the caller can still read action and the chosen delay.
-        Me.Hide()
+        ' Closing a modal dialog does not dispose it, so the caller can still read action and the
+        ' chosen delay.
+        Me.Close()
 
     End Sub
 
     Private Sub cmdKeepIt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKeepIt.Click
 
         action = "Keep It"
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
     Private Sub cmdDeleteIt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteIt.Click
 
         action = "Delete It"
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
     Private Sub cmdRemindLater_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemindLater.Click
 
         action = "Remind Me Again"
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

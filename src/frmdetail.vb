@@ -28,12 +28,12 @@ Public Class frmDetail
     ''' </summary>
     Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
         ' OK 按钮
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
         'Cancel 按钮
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>

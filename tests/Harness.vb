@@ -4,27 +4,20 @@ Imports Microsoft.Win32
 ''' <summary>
 ''' Drives EToDo as its user does: a clean folder and registry, a shown frmMain, toolbar and menu
 ''' clicks raised through the controls' own events, and modal dialogs answered by a timer on the
-''' test's thread. A stand-in desktop opener records what the program hands it.
+''' test's thread.
 ''' </summary>
 Module Harness
 
     Public ReadOnly Folder As String = Application.StartupPath
-    Public ReadOnly Opener As String = Path.Combine(Folder, "opener")
-    Public ReadOnly Opened As String = Path.Combine(Opener, "opened.txt")
 
     Sub New()
-        Directory.CreateDirectory(Opener)
-        File.WriteAllText(Path.Combine(Opener, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & Opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(Opener, "xdg-open") & """").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", Opener & ":" & Environment.GetEnvironmentVariable("PATH"))
         Environment.CurrentDirectory = Folder
     End Sub
 
-    ''' <summary>A fresh machine: no data, no settings, no registry key, nothing opened.</summary>
+    ''' <summary>A fresh machine: no data, no settings, no registry key.</summary>
     Sub Reset()
         File.Delete(Path.Combine(Folder, "Data.xml"))
         File.Delete(Path.Combine(Folder, "Settings.xml"))
-        File.Delete(Opened)
         Registry.LocalMachine.DeleteSubKeyTree("Software\BRARENIA", False)
     End Sub
 
@@ -49,6 +42,13 @@ Module Harness
         Return item
     End Function
 
+    ''' <summary>The tasks of Data.xml with that status, read back through the program's reader.</summary>
+    Function Saved(ByVal status As String) As ListView
+        Dim todo As New ListView, done As New ListView
+        xmlData.populateList(todo, done)
+        Return If(status = "Done", done, todo)
+    End Function
+
     Function Start() As frmMain
         Dim main As New frmMain
         main.Show()
@@ -62,6 +62,14 @@ Module Harness
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop While Now < until
+    End Sub
+
+    Sub PumpUntil(ByVal done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        Do Until done() OrElse Now > until
+            Pump(50)
+        Loop
+        Pump(100)
     End Sub
 
     Function Titles(ByVal list As ListView) As String()
@@ -135,11 +143,6 @@ Module Harness
         Return All(parent).OfType(Of Button)()
     End Function
 
-    Function OpenedLines() As String()
-        If Not File.Exists(Opened) Then Return New String() {}
-        Return File.ReadAllLines(Opened)
-    End Function
-
 End Module
 
 ''' <summary>
@@ -155,6 +158,7 @@ Public MustInherit Class Job
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If TypeOf open Is frmMain Then DirectCast(open, frmMain).Alarm.Dispose()
             open.Close()
         Next
         Pump(100)
