@@ -10,16 +10,29 @@ Module Harness
 
     Public ReadOnly Folder As String = Application.StartupPath
 
+    Public ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
+
     Sub New()
         Environment.CurrentDirectory = Folder
     End Sub
 
-    ''' <summary>A fresh machine: no data, no settings, no registry key.</summary>
+    ''' <summary>A fresh machine: no data, no settings, no registry key, no sound played.</summary>
     Sub Reset()
         File.Delete(Path.Combine(Folder, "Data.xml"))
         File.Delete(Path.Combine(Folder, "Settings.xml"))
         Registry.LocalMachine.DeleteSubKeyTree("Software\BRARENIA", False)
+        For Each sound As String In Played()
+            File.Delete(Path.Combine(Home, sound))
+        Next
     End Sub
+
+    ''' <summary>
+    ''' The sounds played since Reset: in the tests' home (tests/run), ALSA plays each into a file
+    ''' named after its sample rate instead of a sound card.
+    ''' </summary>
+    Function Played() As String()
+        Return Directory.GetFiles(Home, "played-*.raw").Select(Function(f) Path.GetFileName(f)).ToArray()
+    End Function
 
     ''' <summary>Writes Data.xml through the program's own writer.</summary>
     Sub SaveTasks(ByVal todo() As ListViewItem, Optional ByVal done() As ListViewItem = Nothing)

@@ -19,8 +19,9 @@ Public Class ReminderTests
                                  buttons(choice)(f).PerformClick()
                              End Sub)
         Dim main As frmMain = Start()
-        PumpUntil(Function() shownTitle IsNot Nothing)
+        PumpUntil(Function() shownTitle IsNot Nothing AndAlso Played().Any())
         Assert.Equal("Dentist", shownTitle)
+        Assert.Equal({"played-22050.raw"}, Played())
         Dim kept As ListView = Saved("ToDo")
         Select Case choice
             Case 0
@@ -39,8 +40,14 @@ Public Class ReminderTests
     End Sub
 
     <Fact>
-    Public Sub WithoutPopupTheIconFlashesUntilTheTaskIsDoubleClicked()
+    Public Sub WithoutPopupTheChosenSoundPlaysAndTheIconFlashesUntilTheTaskIsDoubleClicked()
+        ' The chosen sound is ding.wav's tone at half its rate, 11025 samples a second.
+        Dim chosen() As Byte = File.ReadAllBytes(Path.Combine(Folder, "ding.wav"))
+        BitConverter.GetBytes(11025).CopyTo(chosen, 24)
+        BitConverter.GetBytes(22050).CopyTo(chosen, 28)
+        File.WriteAllBytes(Path.Combine(Folder, "chosen.wav"), chosen)
         Start().Close()
+        GlobalSettings.SoundFile = Path.Combine(Folder, "chosen.wav")
         GlobalSettings.PopupWindow = "No"
         xmlSettings.writexml()
         SaveTasks({Task("Dentist", due)})
@@ -51,6 +58,7 @@ Public Class ReminderTests
             seen.Add(main.lstv_ToDo.Items(0).ImageIndex)
         Next
         Assert.Equal({1, 2}, seen.OrderBy(Function(n) n))
+        Assert.Equal({"played-11025.raw"}, Played())
 
         Choose(main.lstv_ToDo, "Dentist")
         Answer(Of frmRemind)(Sub(f)

@@ -18,6 +18,7 @@ Public Class SettingsTests
                                    f.TabControl1.SelectedTab = f.tb_Reminder
                                    AnswerFile("Select a Audio Wave File", sound)
                                    f.cmdBrowse.PerformClick()
+                                   f.cmdPlay.PerformClick()
                                    f.chkbox_Popup.Checked = False
                                    f.chkbox_OnTop.Checked = False
                                    f.chkbox_Load.Checked = True
@@ -25,6 +26,8 @@ Public Class SettingsTests
                                End Sub)
         Press(main.Controls_General, "Settings")
         Assert.Equal({True, True, True, False, False}, shown)
+        PumpUntil(Function() Played().Any())
+        Assert.Equal({"played-22050.raw"}, Played())
         Assert.True(xmlSettings.readxml())
         Assert.Equal({"Yes", sound, "No", "False", "Yes", "No"}, {GlobalSettings.PlaySnd, GlobalSettings.SoundFile, GlobalSettings.PopupWindow, GlobalSettings.AlwaysOnTop, GlobalSettings.LoadOnstart, GlobalSettings.MinOnStart})
         Assert.Equal(Application.ExecutablePath, RunValue())
