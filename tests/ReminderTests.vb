@@ -58,6 +58,7 @@ Public Class ReminderTests
             seen.Add(main.lstv_ToDo.Items(0).ImageIndex)
         Next
         Assert.Equal({1, 2}, seen.OrderBy(Function(n) n))
+        PumpUntil(Function() Played().Any())
         Assert.Equal({"played-11025.raw"}, Played())
 
         Choose(main.lstv_ToDo, "Dentist")
