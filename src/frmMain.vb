@@ -14,8 +14,8 @@ Public Class frmMain
     ''' <summary>
     ''' Comma-separated lstv_ToDo positions whose reminder has fired and is unanswered. The "-1"
     ''' head keeps the string from ever being empty, so Split always yields an integer; no list
-    ''' index can match it. Entries are positions, not ids, so removing an item shifts what later
-    ''' entries point to.
+    ''' index can match it. Entries are positions, not ids: when an answer removes its task,
+    ''' removeFromString moves the later entries up with their rows.
     ''' </summary>
     Private alarmedTasks As String = "-1"
     ''' <summary>
@@ -168,9 +168,9 @@ Public Class frmMain
 
     ''' <summary>
     ''' Rebuilds the alarmedTasks field, dropping every entry equal to Val and keeping the "-1"
-    ''' head. Example: "-1,2,5" with Val 2 gives "-1,5".
+    ''' head. Example: "-1,2,5" with Val 2 gives "-1,5", or "-1,4" when row Val was removed.
     ''' </summary>
-    Private Sub removeFromString(ByVal str As String, ByVal Val As Integer)
+    Private Sub removeFromString(ByVal str As String, ByVal Val As Integer, Optional ByVal removed As Boolean = False)
 
         Dim split() As String = alarmedTasks.Split(","c)
         Dim n As Short
@@ -178,7 +178,9 @@ Public Class frmMain
         alarmedTasks = "-1"
 
         For n = 0 To CShort(split.GetUpperBound(0))
-            If CInt(split(n)) <> Val And CInt(split(n)) <> -1 Then
+            If removed And CInt(split(n)) > Val Then
+                alarmedTasks = alarmedTasks + "," + CStr(CInt(split(n)) - 1)
+            ElseIf CInt(split(n)) <> Val And CInt(split(n)) <> -1 Then
                 alarmedTasks = alarmedTasks + "," + split(n)
             End If
         Next
@@ -231,23 +233,20 @@ Public Class frmMain
                 ElseIf ALARM_REMIND.action = "Remind Me Again" Then
                     lstv_ToDo.Items.Item(indexid).SubItems(2).Text = "Yes"
 
-                    ' The snooze text must be "<number> <unit>", e.g. "15 Minutes". Any other unit
-                    ' leaves both dates unchanged but still re-arms the task.
+                    ' The snooze text must be "<number> <unit>", e.g. "15 Minutes", counted from Now.
+                    ' Any other unit leaves both dates unchanged but still re-arms the task.
                     Dim splitted() As String = ALARM_REMIND.cmbAddTime.Text.Split(" "c)
                     If splitted(1) = "Minute" Or splitted(1) = "Minutes" Then
-                        ' The snooze is added to the stored reminder time, not to Now. A 09:00
-                        ' reminder answered at 11:00 with "1 Hour" becomes 10:00, still past, and
-                        ' fires again on the next tick.
-                        lstv_ToDo.Items.Item(indexid).SubItems(4).Text = CStr(CDate(lstv_ToDo.Items.Item(indexid).SubItems(4).Text).AddMinutes(CDbl(splitted(0))))
-                        lstv_ToDo.Items.Item(indexid).SubItems(3).Text = CDate(lstv_ToDo.Items.Item(indexid).SubItems(3).Text).AddMinutes(CDbl(splitted(0))).ToShortDateString()
+                        lstv_ToDo.Items.Item(indexid).SubItems(4).Text = CStr(Now.AddMinutes(CDbl(splitted(0))))
+                        lstv_ToDo.Items.Item(indexid).SubItems(3).Text = Now.AddMinutes(CDbl(splitted(0))).ToShortDateString()
 
                     ElseIf splitted(1) = "Hour" Or splitted(1) = "Hours" Then
-                        lstv_ToDo.Items.Item(indexid).SubItems(4).Text = CStr(CDate(lstv_ToDo.Items.Item(indexid).SubItems(4).Text).AddHours(CDbl(splitted(0))))
-                        lstv_ToDo.Items.Item(indexid).SubItems(3).Text = CDate(lstv_ToDo.Items.Item(indexid).SubItems(3).Text).AddHours(CDbl(splitted(0))).ToShortDateString
+                        lstv_ToDo.Items.Item(indexid).SubItems(4).Text = CStr(Now.AddHours(CDbl(splitted(0))))
+                        lstv_ToDo.Items.Item(indexid).SubItems(3).Text = Now.AddHours(CDbl(splitted(0))).ToShortDateString
 
                     ElseIf splitted(1) = "Day" Or splitted(1) = "Days" Then
-                        lstv_ToDo.Items.Item(indexid).SubItems(4).Text = CStr(CDate(lstv_ToDo.Items.Item(indexid).SubItems(4).Text).AddDays(CDbl(splitted(0))))
-                        lstv_ToDo.Items.Item(indexid).SubItems(3).Text = CDate(lstv_ToDo.Items.Item(indexid).SubItems(3).Text).AddDays(CDbl(splitted(0))).ToShortDateString
+                        lstv_ToDo.Items.Item(indexid).SubItems(4).Text = CStr(Now.AddDays(CDbl(splitted(0))))
+                        lstv_ToDo.Items.Item(indexid).SubItems(3).Text = Now.AddDays(CDbl(splitted(0))).ToShortDateString
                     End If
                     lstv_ToDo.Items.Item(indexid).ImageIndex = 1
 
@@ -256,7 +255,7 @@ Public Class frmMain
                 ALARM_REMIND.Dispose()
                 ' Clearing the index stops its flashing. This happens before Alarm restarts so the
                 ' next tick sees the task as answered.
-                removeFromString(alarmedTasks, indexid)
+                removeFromString(alarmedTasks, indexid, ALARM_REMIND.action = "Have Done It" Or ALARM_REMIND.action = "Delete It")
                 Alarm.Start()
                 FlashIcon.Stop()
 
@@ -651,8 +650,8 @@ Public Class frmMain
                                     todoitem.SubItems(2).Text = "No"
                                     todoitem.SubItems(6).Text = CStr(Now)
                                     todoitem.ImageIndex = 0
-                                    ' Removal shifts later positions. The Exit For below ends the
-                                    ' scan before any shifted index is used.
+                                    ' Removal shifts later rows; removeFromString below moves their
+                                    ' entries, and the Exit For ends the scan before ile is reused.
                                     lstv_ToDo.Items.Item(ile).Remove()
                                     lstv_Done.Items.Add(todoitem).Selected = False
 
@@ -674,23 +673,23 @@ Public Class frmMain
 
                                     Dim splitted() As String = ALARM_REMIND.cmbAddTime.Text.Split(" "c)
                                     If splitted(1) = "Minute" Or splitted(1) = "Minutes" Then
-                                        lstv_ToDo.Items.Item(ile).SubItems(4).Text = CStr(CDate(lstv_ToDo.Items.Item(ile).SubItems(4).Text).AddMinutes(CDbl(splitted(0))))
-                                        lstv_ToDo.Items.Item(ile).SubItems(3).Text = CDate(lstv_ToDo.Items.Item(ile).SubItems(3).Text).AddMinutes(CDbl(splitted(0))).ToShortDateString()
+                                        lstv_ToDo.Items.Item(ile).SubItems(4).Text = CStr(Now.AddMinutes(CDbl(splitted(0))))
+                                        lstv_ToDo.Items.Item(ile).SubItems(3).Text = Now.AddMinutes(CDbl(splitted(0))).ToShortDateString()
 
                                     ElseIf splitted(1) = "Hour" Or splitted(1) = "Hours" Then
-                                        lstv_ToDo.Items.Item(ile).SubItems(4).Text = CStr(CDate(lstv_ToDo.Items.Item(ile).SubItems(4).Text).AddHours(CDbl(splitted(0))))
-                                        lstv_ToDo.Items.Item(ile).SubItems(3).Text = CDate(lstv_ToDo.Items.Item(ile).SubItems(3).Text).AddHours(CDbl(splitted(0))).ToShortDateString
+                                        lstv_ToDo.Items.Item(ile).SubItems(4).Text = CStr(Now.AddHours(CDbl(splitted(0))))
+                                        lstv_ToDo.Items.Item(ile).SubItems(3).Text = Now.AddHours(CDbl(splitted(0))).ToShortDateString
 
                                     ElseIf splitted(1) = "Day" Or splitted(1) = "Days" Then
-                                        lstv_ToDo.Items.Item(ile).SubItems(4).Text = CStr(CDate(lstv_ToDo.Items.Item(ile).SubItems(4).Text).AddDays(CDbl(splitted(0))))
-                                        lstv_ToDo.Items.Item(ile).SubItems(3).Text = CDate(lstv_ToDo.Items.Item(ile).SubItems(3).Text).AddDays(CDbl(splitted(0))).ToShortDateString
+                                        lstv_ToDo.Items.Item(ile).SubItems(4).Text = CStr(Now.AddDays(CDbl(splitted(0))))
+                                        lstv_ToDo.Items.Item(ile).SubItems(3).Text = Now.AddDays(CDbl(splitted(0))).ToShortDateString
                                     End If
                                     lstv_ToDo.Items.Item(ile).ImageIndex = 1
 
                                     xmlData.writexml(lstv_ToDo, lstv_Done)
                                 End If
                                 ALARM_REMIND.Dispose()
-                                removeFromString(alarmedTasks, ile)
+                                removeFromString(alarmedTasks, ile, ALARM_REMIND.action = "Have Done It" Or ALARM_REMIND.action = "Delete It")
                                 FlashIcon.Stop()
                                 Exit For
                             End If

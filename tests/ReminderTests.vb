@@ -1,8 +1,8 @@
 Public Class ReminderTests
     Inherits Job
 
-    ''' <summary>A task whose reminder came a minute ago, to the second as the list keeps it.</summary>
-    Private ReadOnly due As Date = Date.Parse(Now.AddMinutes(-1).ToString())
+    ''' <summary>A task whose reminder came two hours ago, to the second as the list keeps it.</summary>
+    Private ReadOnly due As Date = Date.Parse(Now.AddHours(-2).ToString())
 
     <Theory>
     <InlineData(0)>
@@ -15,7 +15,7 @@ Public Class ReminderTests
         Dim shownTitle As String = Nothing
         Answer(Of frmRemind)(Sub(f)
                                  shownTitle = f.txtbox_Title.Text
-                                 f.cmbAddTime.Text = "5 Minutes"
+                                 f.cmbAddTime.Text = "1 Hour"
                                  buttons(choice)(f).PerformClick()
                              End Sub)
         Dim main As frmMain = Start()
@@ -34,7 +34,10 @@ Public Class ReminderTests
                 Assert.Empty(main.lstv_ToDo.Items)
                 Assert.Empty(kept.Items)
             Case 3
-                Assert.Equal({"Yes", CStr(due.AddMinutes(5))}, {kept.Items(0).SubItems(2).Text, kept.Items(0).SubItems(4).Text})
+                ' The late reminder comes due again an hour from now, not at once.
+                Dim remindAt As Date = CDate(kept.Items(0).SubItems(4).Text)
+                Assert.InRange(remindAt, Now.AddMinutes(59), Now.AddHours(1))
+                Assert.Equal({"Yes", remindAt.ToShortDateString}, {kept.Items(0).SubItems(2).Text, kept.Items(0).SubItems(3).Text})
                 Assert.Equal(1, main.lstv_ToDo.Items(0).ImageIndex)
         End Select
     End Sub
@@ -69,8 +72,41 @@ Public Class ReminderTests
         Raise(main.lstv_ToDo, "OnDoubleClick", EventArgs.Empty)
         Pump(1200)
         Dim snoozed As ListViewItem = Saved("ToDo").Items(0)
-        Assert.Equal({due.AddDays(2).ToShortDateString, CStr(due.AddDays(2))}, {snoozed.SubItems(3).Text, snoozed.SubItems(4).Text})
+        Assert.InRange(CDate(snoozed.SubItems(4).Text), Now.AddDays(2).AddMinutes(-1), Now.AddDays(2))
+        Assert.Equal(CDate(snoozed.SubItems(4).Text).ToShortDateString, snoozed.SubItems(3).Text)
         Assert.Equal(1, main.lstv_ToDo.Items(0).ImageIndex)
+    End Sub
+
+    ''' <summary>
+    ''' With pop-ups off, a removing answer to the first of two flashing tasks leaves the second
+    ''' answering by double-click, and a task without a reminder still moves to Done.
+    ''' </summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub RemovingAnAlarmedTaskLeavesTheOthersAlarmedInTheirRows(ByVal done As Boolean)
+        Start().Close()
+        GlobalSettings.PopupWindow = "No"
+        xmlSettings.writexml()
+        SaveTasks({Task("Call Bob", due), Task("Pay rent", due), Task("Old note")})
+        Dim main As frmMain = Start()
+        Pump(1200)
+        Choose(main.lstv_ToDo, "Call Bob")
+        Answer(Of frmRemind)(Sub(f) Call If(done, f.cmdDoneIt, f.cmdDeleteIt).PerformClick())
+        Raise(main.lstv_ToDo, "OnDoubleClick", EventArgs.Empty)
+
+        Dim shownTitle As String = Nothing
+        Answer(Of frmRemind)(Sub(f)
+                                 shownTitle = f.txtbox_Title.Text
+                                 f.cmdKeepIt.PerformClick()
+                             End Sub)
+        Choose(main.lstv_ToDo, "Old note")
+        Raise(main.lstv_ToDo, "OnDoubleClick", EventArgs.Empty)
+        Choose(main.lstv_ToDo, "Pay rent")
+        Raise(main.lstv_ToDo, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal("Pay rent", shownTitle)
+        Assert.Equal({"Pay rent"}, Titles(main.lstv_ToDo))
+        Assert.Equal(If(done, {"Call Bob", "Old note"}, {"Old note"}), Titles(main.lstv_Done))
     End Sub
 
 End Class

@@ -41,9 +41,14 @@ Public Class RuleTests
             Dim check As MethodInfo = GetType(frmMain).GetMethod("checkString", flags)
             Assert.Equal({True, False}, {check.Invoke(main, New Object() {"-1,2,5", 5}), check.Invoke(main, New Object() {"-1,2,5", 3})})
             Dim field As FieldInfo = GetType(frmMain).GetField("alarmedTasks", flags)
+            Dim remove As MethodInfo = GetType(frmMain).GetMethod("removeFromString", flags)
             field.SetValue(main, "-1,2,5,2")
-            GetType(frmMain).GetMethod("removeFromString", flags).Invoke(main, New Object() {"", 2})
+            remove.Invoke(main, New Object() {"", 2, False})
             Assert.Equal("-1,5", field.GetValue(main))
+            ' When the answer removed row 2, the rows below it move up one, those above stay.
+            field.SetValue(main, "-1,1,2,5")
+            remove.Invoke(main, New Object() {"", 2, True})
+            Assert.Equal("-1,1,4", field.GetValue(main))
         End Using
     End Sub
 
