@@ -14,7 +14,7 @@ Public Class frmMain
     ''' <summary>
     ''' Comma-separated lstv_ToDo positions whose reminder has fired and is unanswered. The "-1"
     ''' head keeps the string from ever being empty, so Split always yields an integer; no list
-    ''' index can match it. Entries are positions, not ids: when an answer removes its task,
+    ''' index can match it. Entries are positions, not ids: whenever a row leaves lstv_ToDo,
     ''' removeFromString moves the later entries up with their rows.
     ''' </summary>
     Private alarmedTasks As String = "-1"
@@ -264,6 +264,7 @@ Public Class frmMain
                 todoitem.SubItems(2).Text = "No"
                 todoitem.SubItems(6).Text = CStr(Now)
                 todoitem.ImageIndex = 0
+                removeFromString(alarmedTasks, indexid, True)
                 lstv_ToDo.FocusedItem.Remove()
                 lstv_Done.Items.Add(todoitem).Selected = False
             End If
@@ -408,6 +409,7 @@ Public Class frmMain
         ElseIf e.Button.ToolTipText = "Delete" Then
             Try
                 If lstv_ToDo.FocusedItem.Selected() Then
+                    removeFromString(alarmedTasks, lstv_ToDo.FocusedItem.Index, True)
                     lstv_ToDo.FocusedItem.Remove()
 
                     xmlData.writexml(lstv_ToDo, lstv_Done)
@@ -424,6 +426,7 @@ Public Class frmMain
                     todoitem.SubItems(2).Text = "No"
                     todoitem.SubItems(6).Text = CStr(Now)
                     todoitem.ImageIndex = 0
+                    removeFromString(alarmedTasks, lstv_ToDo.FocusedItem.Index, True)
                     lstv_ToDo.FocusedItem.Remove()
                     lstv_Done.Items.Add(todoitem).Selected = False
 

@@ -78,22 +78,31 @@ Public Class ReminderTests
     End Sub
 
     ''' <summary>
-    ''' With pop-ups off, a removing answer to the first of two flashing tasks leaves the second
-    ''' answering by double-click, and a task without a reminder still moves to Done.
+    ''' With pop-ups off, a row that leaves the list above a flashing task, by a reminder's answer,
+    ''' the toolbar's Done or Delete or a plain double-click, leaves that task answering by
+    ''' double-click without a second sound, and a task without a reminder still moves to Done.
     ''' </summary>
     <Theory>
-    <InlineData(True)>
-    <InlineData(False)>
-    Public Sub RemovingAnAlarmedTaskLeavesTheOthersAlarmedInTheirRows(ByVal done As Boolean)
+    <InlineData("Have done it")>
+    <InlineData("Delete it")>
+    <InlineData("Done")>
+    <InlineData("Delete")>
+    <InlineData("double-click")>
+    Public Sub RemovingARowLeavesTheAlarmedTasksInTheirRows(ByVal how As String)
         Start().Close()
         GlobalSettings.PopupWindow = "No"
         xmlSettings.writexml()
-        SaveTasks({Task("Call Bob", due), Task("Pay rent", due), Task("Old note")})
+        Dim answered As Boolean = how.EndsWith(" it")
+        SaveTasks({Task("Call Bob", If(answered, due, Nothing)), Task("Pay rent", due), Task("Old note")})
         Dim main As frmMain = Start()
         Pump(1200)
+        PumpUntil(Function() Played().Any())
+        File.Delete(Path.Combine(Home, Played()(0)))
         Choose(main.lstv_ToDo, "Call Bob")
-        Answer(Of frmRemind)(Sub(f) Call If(done, f.cmdDoneIt, f.cmdDeleteIt).PerformClick())
-        Raise(main.lstv_ToDo, "OnDoubleClick", EventArgs.Empty)
+        If answered Then Answer(Of frmRemind)(Sub(f) Call If(how = "Have done it", f.cmdDoneIt, f.cmdDeleteIt).PerformClick())
+        If how = "Done" Or how = "Delete" Then Press(main.Controls_ToDo, how) Else Raise(main.lstv_ToDo, "OnDoubleClick", EventArgs.Empty)
+        Pump(1200)
+        Assert.Empty(Played())
 
         Dim shownTitle As String = Nothing
         Answer(Of frmRemind)(Sub(f)
@@ -106,7 +115,7 @@ Public Class ReminderTests
         Raise(main.lstv_ToDo, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("Pay rent", shownTitle)
         Assert.Equal({"Pay rent"}, Titles(main.lstv_ToDo))
-        Assert.Equal(If(done, {"Call Bob", "Old note"}, {"Old note"}), Titles(main.lstv_Done))
+        Assert.Equal(If(how.StartsWith("Delete"), {"Old note"}, {"Call Bob", "Old note"}), Titles(main.lstv_Done))
     End Sub
 
 End Class
