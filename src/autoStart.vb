@@ -14,6 +14,7 @@ Module autoStart
             lcurrentuser = Registry.CurrentUser
             lKey = lcurrentuser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             lKey.SetValue("e-Task", cPGM)
+            lKey.Close()
         Catch ex As Exception
 
         End Try
@@ -25,8 +26,10 @@ Module autoStart
             Dim lcurrentuser As RegistryKey
             lcurrentuser = Registry.CurrentUser
             lKey = lcurrentuser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            ' Name must match the one written by LoadByRegistry.
-            lKey.DeleteValue("e-Task")
+            ' Name must match the one written by LoadByRegistry. A missing value is no error, so
+            ' the key is closed either way.
+            lKey.DeleteValue("e-Task", False)
+            lKey.Close()
         Catch ex As Exception
 
         End Try

@@ -81,6 +81,7 @@ Public Class frmAddTask
             Dim msgForm As New frmMessagebox
             msgForm.Message = "Title Can't be Empty."
             msgForm.ShowDialog(Me)
+            msgForm.Dispose()
             txtbox_Title.Focus()
             Return False
         End If

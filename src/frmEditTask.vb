@@ -91,6 +91,7 @@ Partial Public Class frmEditTask
             Dim MesageBox As New frmMessagebox
             MesageBox.Message = "Title Can't be Empty."
             MesageBox.ShowDialog(Me)
+            MesageBox.Dispose()
             txtbox_Title.Focus()
             Return False
         Else

@@ -269,6 +269,8 @@ Public Class frmMain
                 lstv_Done.Items.Add(todoitem).Selected = False
             End If
         Catch exp As Exception
+            ' A failure after Alarm.Stop above must not leave the reminders stopped.
+            Alarm.Start()
         End Try
     End Sub
 
@@ -729,8 +731,11 @@ Public Class frmMain
     Private Sub pb_Logo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pb_Logo.Click
         Dim DegResult As DialogResult = getLogoDialog.ShowDialog(Me)
         If DegResult = DialogResult.OK Then
-            ' Image.FromFile keeps the file open while the image is in use.
+            ' Image.FromFile keeps the file open while the image is in use, so the one it
+            ' replaces is disposed.
+            Dim oldLogo As Image = pb_Logo.Image
             pb_Logo.Image = Image.FromFile(getLogoDialog.FileName)
+            If oldLogo IsNot Nothing Then oldLogo.Dispose()
             GlobalSettings.LogoPath = getLogoDialog.FileName
         End If
     End Sub

@@ -145,7 +145,7 @@ Public Class frmSettings
                 ' win.
                 chkbox_Playsound.Checked = False
                 txtboxsound.Enabled = False
-                cmdBrowse.Enabled = True
+                cmdBrowse.Enabled = False
                 cmdPlay.Enabled = False
                 txtboxsound.Text = ""
             End If

@@ -114,10 +114,11 @@ Module xmlData
     End Sub
     'Write Data From List
     Sub writexml(ByRef Lstv_ToDo As ListView, ByRef Lstv_Done As ListView)
+        ' The lists are written to memory first and Data.xml is replaced only once every item is
+        ' written, so a failure leaves the saved tasks as they were; the user is told of it.
+        Dim buffer As New IO.MemoryStream
         Try
-            ' The file is truncated here, before any item is read; an exception later, such as an
-            ' item with fewer than eight subitems, is swallowed and leaves Data.xml cut short.
-            mywriter = New XmlTextWriter(Application.StartupPath & "\Data.xml", Nothing)
+            mywriter = New XmlTextWriter(buffer, Nothing)
             With mywriter
                 .Indentation = 4
                 .IndentChar = " "c
@@ -169,9 +170,10 @@ Module xmlData
                 .WriteEndDocument()
             End With 'End With Structure
             mywriter.Flush()
+            IO.File.WriteAllBytes(Application.StartupPath & "\Data.xml", buffer.ToArray())
             mywriter.Close() 'Stream Down
         Catch ex As Exception
-
+            MsgBox("Unable to save the task list. " + ex.Message, MsgBoxStyle.Exclamation, "e-Task")
         End Try
     End Sub
 

@@ -10,10 +10,11 @@ Module xmlSettings
 
 
     Sub writexml()
+        ' The file is replaced on every save, once every setting is written to memory; a save
+        ' that fails leaves the file as it was and tells the user.
+        Dim buffer As New IO.MemoryStream
         Try
-            ' The file is replaced on every save; any failure in this sub is swallowed, so a save
-            ' that fails reports nothing.
-            mywriter = New XmlTextWriter(Application.StartupPath & "\Settings.xml", Nothing)
+            mywriter = New XmlTextWriter(buffer, Nothing)
             With mywriter
                 .Indentation = 4
                 .IndentChar = " "c
@@ -37,8 +38,10 @@ Module xmlSettings
                 .WriteEndDocument()
             End With 'End With Structure
             mywriter.Flush()
+            IO.File.WriteAllBytes(Application.StartupPath & "\Settings.xml", buffer.ToArray())
             mywriter.Close() 'Stream Down
         Catch ex As Exception
+            MsgBox("Unable to save the settings. " + ex.Message, MsgBoxStyle.Exclamation, "e-Task")
         End Try
     End Sub
     ''' <summary>

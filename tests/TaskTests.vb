@@ -50,6 +50,25 @@ Public Class TaskTests
     End Sub
 
     <Fact>
+    Public Sub AddTaskThatCannotBeSavedSaysSo()
+        Dim main As frmMain = Start()
+        Dim said As New List(Of String)
+        Directory.CreateDirectory(Path.Combine(Folder, "Data.xml"))
+        Try
+            Answer(Of frmAddTask)(Sub(f)
+                                      f.txtbox_Title.Text = "Dentist"
+                                      f.btn_OK.PerformClick()
+                                  End Sub)
+            AnswerMsgBox("OK", said)
+            Press(main.Controls_ToDo, "New")
+            PumpUntil(Function() said.Count > 0)
+        Finally
+            Directory.Delete(Path.Combine(Folder, "Data.xml"))
+        End Try
+        Assert.StartsWith("Unable to save the task list. ", said.Single())
+    End Sub
+
+    <Fact>
     Public Sub EditOpensFilledAndWritesBack()
         SaveTasks({Task("Dentist", Now.AddDays(1))})
         Dim main As frmMain = Start()
