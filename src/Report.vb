@@ -11,9 +11,9 @@ Module Report
     Private filePath As String 'Storing Path here
     Function CreateReport(ByRef lstv As ListView, ByVal Message As String) As Boolean
         Try
-            Dim dialogy As New SaveFileDialog
+            Dim saveDialog As New SaveFileDialog
 
-            With dialogy
+            With saveDialog
                 .Filter = "HTML | *.html"
                 .DefaultExt = "html"
                 .AddExtension = True
@@ -22,11 +22,11 @@ Module Report
             End With
 
             'choosing location to save to, path stored for viewing the report later
-            If dialogy.ShowDialog = DialogResult.OK Then
-                filePath = dialogy.FileName()
-                dialogy.Dispose()
+            If saveDialog.ShowDialog = DialogResult.OK Then
+                filePath = saveDialog.FileName()
+                saveDialog.Dispose()
             Else
-                dialogy.Dispose()
+                saveDialog.Dispose()
                 Return False
             End If
 

@@ -88,10 +88,10 @@ Partial Public Class frmEditTask
     Public Function Validate_Form() As Boolean
         ' Only an empty title is rejected. A title of spaces passes.
         If txtbox_Title.Text = "" Then
-            Dim MesageBox As New frmMessagebox
-            MesageBox.Message = "Title Can't be Empty."
-            MesageBox.ShowDialog(Me)
-            MesageBox.Dispose()
+            Dim msgForm As New frmMessagebox
+            msgForm.Message = "Title Can't be Empty."
+            msgForm.ShowDialog(Me)
+            msgForm.Dispose()
             txtbox_Title.Focus()
             Return False
         Else
@@ -101,12 +101,12 @@ Partial Public Class frmEditTask
 
     End Function 'Validate_Form
 
-    Private Sub frmAddTask_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmEditTask_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         e.Cancel = False
         Me.Hide()
     End Sub
 
-    Private Sub frmAddTask_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEditTask_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If AddEditDetailMode = 1 Then
             ' This selects "Low". With DropDownList and no selection, SelectedItem would be

@@ -52,14 +52,14 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
-            Dim MyName As String, MyPath As String
+            Dim MyName As String, MyProcessName As String
 
             ' Another running process with this executable's name means a copy is already open, so
             ' this one quits.
             MyName = Process.GetCurrentProcess.MainModule.ModuleName
-            MyPath = System.IO.Path.GetFileNameWithoutExtension(MyName)
+            MyProcessName = System.IO.Path.GetFileNameWithoutExtension(MyName)
 
-            If Process.GetProcessesByName(MyPath).Length > 1 Then
+            If Process.GetProcessesByName(MyProcessName).Length > 1 Then
 
                 Application.Exit()
                 Exit Sub
@@ -729,8 +729,8 @@ Public Class frmMain
     End Sub
     ' Change The Logo By Clicking on PictureBox
     Private Sub pb_Logo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pb_Logo.Click
-        Dim DegResult As DialogResult = getLogoDialog.ShowDialog(Me)
-        If DegResult = DialogResult.OK Then
+        Dim DlgResult As DialogResult = getLogoDialog.ShowDialog(Me)
+        If DlgResult = DialogResult.OK Then
             ' Image.FromFile keeps the file open while the image is in use, so the one it
             ' replaces is disposed.
             Dim oldLogo As Image = pb_Logo.Image
