@@ -29,7 +29,7 @@ Public Class frmAddTask
     Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
         ' A failed check returns before OkCancel is set, so the dialog stays open.
         If Validate_Form() = False Then Exit Sub
-        If AddEditDetailMode = 1 Then
+        If AddEditDetailMode = MODES.NEW_DATA Then
             ' Subitem order is fixed: comments, reminder Yes/No, date, date plus time, current
             ' time, "Null", priority.
             LItem = New ListViewItem
@@ -52,7 +52,7 @@ Public Class frmAddTask
             LItem.SubItems.Add(Now)
             LItem.SubItems.Add("Null")
             LItem.SubItems.Add(cmbPriority.SelectedItem)
-        ElseIf AddEditDetailMode = 2 Then
+        ElseIf AddEditDetailMode = MODES.EDIT_DATA Then
 
         ElseIf AddEditDetailMode = 3 Then
 
@@ -94,7 +94,7 @@ Public Class frmAddTask
     End Sub
 
     Private Sub frmAddTask_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If AddEditDetailMode = 1 Then   'Add Task
+        If AddEditDetailMode = MODES.NEW_DATA Then   'Add Task
             cmbPriority.SelectedIndex = 0
             dtp_Date.Value = Now
             dtp_Time.Value = Now

@@ -28,7 +28,7 @@ Partial Public Class frmEditTask
         If Validate_Form() = False Then
             Exit Sub
         Else
-            If AddEditDetailMode = 1 Then
+            If AddEditDetailMode = MODES.NEW_DATA Then
                 ' Subitems are appended in a fixed column order: comments, remind flag, date, date
                 ' plus time, created, "Null", priority. Changing the order shifts every column
                 ' after it.
@@ -53,7 +53,7 @@ Partial Public Class frmEditTask
                 LItem.SubItems.Add(Now())
                 LItem.SubItems.Add("Null")
                 LItem.SubItems.Add(cmbPriority.SelectedItem)
-            ElseIf AddEditDetailMode = 2 Then
+            ElseIf AddEditDetailMode = MODES.EDIT_DATA Then
 
             ElseIf AddEditDetailMode = 3 Then
 
@@ -108,7 +108,7 @@ Partial Public Class frmEditTask
 
     Private Sub frmEditTask_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If AddEditDetailMode = 1 Then
+        If AddEditDetailMode = MODES.NEW_DATA Then
             ' This selects "Low". With DropDownList and no selection, SelectedItem would be
             ' Nothing in the new row.
             cmbPriority.SelectedIndex = 0
