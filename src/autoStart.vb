@@ -1,19 +1,15 @@
 Imports Microsoft.Win32
 
 Module autoStart
-    Private cPGM As String
     ''' <summary>
     ''' Windows starts each per-user Run value at logon; every failure, missing key included, is
     ''' silently ignored.
     ''' </summary>
     Public Sub LoadByRegistry()
         Try
-            cPGM = Application.ExecutablePath()
             Dim lKey As RegistryKey
-            Dim lcurrentuser As RegistryKey
-            lcurrentuser = Registry.CurrentUser
-            lKey = lcurrentuser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            lKey.SetValue("e-Task", cPGM)
+            lKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            lKey.SetValue("e-Task", Application.ExecutablePath())
             lKey.Close()
         Catch ex As Exception
 
@@ -23,9 +19,7 @@ Module autoStart
     Public Sub donotLoadByRegistry()
         Try
             Dim lKey As RegistryKey
-            Dim lcurrentuser As RegistryKey
-            lcurrentuser = Registry.CurrentUser
-            lKey = lcurrentuser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            lKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' Name must match the one written by LoadByRegistry. A missing value is no error, so
             ' the key is closed either way.
             lKey.DeleteValue("e-Task", False)
